@@ -273,7 +273,7 @@ Public Class EditForm
 
     Private Sub btnSelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelAll.Click
         For i As Integer = 0 To GlobalStuff.CurModel.PolyList.Count - 1
-            GlobalStuff.CurModel.SelectPoly(CUInt(i), True)
+            GlobalStuff.CurModel.SetSelection(CUInt(i), True)
         Next
         ' Raising the event makes this form refresh itself through OnPolySelected.
         GlobalEvents.SelectionUpdated()
@@ -281,14 +281,14 @@ Public Class EditForm
 
     Private Sub btnSelNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelNone.Click
         For i As Integer = 0 To GlobalStuff.CurModel.PolyList.Count - 1
-            GlobalStuff.CurModel.SelectPoly(CUInt(i), False)
+            GlobalStuff.CurModel.SetSelection(CUInt(i), False)
         Next
         GlobalEvents.SelectionUpdated()
     End Sub
 
     Private Sub btnSelInvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelInvert.Click
         For i As Integer = 0 To GlobalStuff.CurModel.PolyList.Count - 1
-            GlobalStuff.CurModel.SelectPoly(CUInt(i), Not GlobalStuff.CurModel.PolyList(i).IsSelected)
+            GlobalStuff.CurModel.SetSelection(CUInt(i), Not GlobalStuff.CurModel.PolyList(i).IsSelected)
         Next
         GlobalEvents.SelectionUpdated()
     End Sub

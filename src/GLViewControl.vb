@@ -62,6 +62,14 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
         ResetCamera()
     End Sub
 
+    ' turns the camera back to look down the Z axis from far enough out that the +-128 axes
+    ' are all in view
+    Public Sub ResetCamera()
+        CameraRotationH = 0
+        CameraRotationV = 0
+        CameraPosition = New Vector(0, 0, 256)
+    End Sub
+
 
 #Region "Texture"
 
@@ -354,9 +362,9 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
         ' it may be an idea to make the rendering control always visible, but bring it to the back
         SelectDraw()
 
-        ' Window Y grows downward and GL rows grow upward, so Y is flipped. The result is the
-        ' polygon index plus one, or 0 for background.
-        GL.glReadPixels(pos.X, Me.Height - pos.Y, 1, 1, OpenGL.GL_RGB, OpenGL.GL_UNSIGNED_BYTE, pixel)
+        ' Window Y grows downward and GL rows grow upward, so Y is flipped: window row 0 is GL row
+        ' Height - 1. The result is the polygon index plus one, or 0 for background.
+        GL.glReadPixels(pos.X, Me.Height - 1 - pos.Y, 1, 1, OpenGL.GL_RGB, OpenGL.GL_UNSIGNED_BYTE, pixel)
 
         ' low-to-high byte order conversion to an uint32 value
         Return Convert.ToUInt32(pixel(0)) Or (Convert.ToUInt32(pixel(1)) << 8) Or (Convert.ToUInt32(pixel(2)) << 16)

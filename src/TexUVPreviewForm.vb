@@ -33,6 +33,23 @@ Partial Public Class TexUVPreviewForm
 
 	End Sub
 
+	' Draws the image stretched to width x height, if one is given, then the outline of every
+	' polygon on that texture slot (only the selected ones unless allPolys) in lineColor.
+	Public Sub RenderUVs(ByVal slot As Byte, ByVal width As Integer, ByVal height As Integer, ByVal allPolys As Boolean, ByVal g As Graphics, ByVal lineColor As Color, ByVal img As Image)
+		If img IsNot Nothing Then g.DrawImage(img, 0, 0, width, height)
+		Using pen As New Pen(lineColor)
+			For Each tri As Triangle In CurModel.PolyList
+				If tri.TextureNum = slot And (allPolys Or tri.IsSelected) Then
+					g.DrawPolygon(pen, New PointF() {UVToPoint(tri.UV1, width, height), UVToPoint(tri.UV2, width, height), UVToPoint(tri.UV3, width, height)})
+				End If
+			Next
+		End Using
+	End Sub
+
+	Private Shared Function UVToPoint(ByVal uv As UnModel.UV, ByVal width As Integer, ByVal height As Integer) As PointF
+		Return New PointF(uv.U * width, (1 - uv.V) * height)
+	End Function
+
 	Public Enum EEditMode
 		MoveTris
 		MoveSingleVerts

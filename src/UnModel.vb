@@ -166,6 +166,55 @@ Public Module UnModel
             PolyList = New List(Of Triangle)
         End Sub
 
+        ' Reads a model back from what Save writes. With an empty animFile only the polygons are
+        ' read.
+        Public Sub New(ByVal dataFile As String, ByVal animFile As String)
+            Me.New()
+            Dim numVerts As Integer
+            Using file As New BinaryReader(New FileStream(dataFile, FileMode.Open, FileAccess.Read, FileShare.Read))
+                Dim numPolys As Integer = file.ReadUInt16()
+                numVerts = file.ReadUInt16()
+                file.ReadBytes(44)
+
+                For i As Integer = 1 To numPolys
+                    Dim tri As New Triangle
+                    ' Wedges come in 3, 2, 1 order, as Save writes them.
+                    tri.Vert3 = file.ReadUInt16()
+                    tri.Vert2 = file.ReadUInt16()
+                    tri.Vert1 = file.ReadUInt16()
+                    tri.PolyType = file.ReadByte()
+                    tri.PolyColor = file.ReadByte()
+                    tri.UV3 = ReadUV(file)
+                    tri.UV2 = ReadUV(file)
+                    tri.UV1 = ReadUV(file)
+                    tri.TextureNum = file.ReadByte()
+                    file.ReadByte()
+                    PolyList.Add(tri)
+                Next
+            End Using
+
+            If animFile = "" Then Return
+            Using file As New BinaryReaderExt(New FileStream(animFile, FileMode.Open, FileAccess.Read, FileShare.Read))
+                Dim numFrames As Integer = file.ReadUInt16()
+                Dim frameSize As Integer = file.ReadUInt16()
+                ReDim Verts(numFrames - 1, numVerts - 1)
+
+                For f As Integer = 0 To numFrames - 1
+                    For v As Integer = 0 To numVerts - 1
+                        Verts(f, v) = file.ReadXYZ()
+                    Next
+                    ' A frame may hold more bytes than its vertices need.
+                    file.ReadBytes(frameSize - numVerts * 4)
+                Next
+            End Using
+        End Sub
+
+        ' Reads a UV written by CramUV, V stored flipped.
+        Private Shared Function ReadUV(ByVal file As BinaryReader) As UV
+            Dim u As Single = CSng(file.ReadByte() / 255)
+            Return New UV(u, CSng(1 - file.ReadByte() / 255))
+        End Function
+
         ' Writes out this model's data file and animation file.
         Public Sub Save(ByVal dataFile As String, ByVal animFile As String)
 
