@@ -342,7 +342,9 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
     End Function
 
     Public Sub LoadTexture(ByVal slot As Integer, ByVal file As String)
+        Dim before As Bitmap = myGLView.BitmapsToDraw(slot)
         myGLView.SetTexture(CByte(slot), file)
+        If myGLView.BitmapsToDraw(slot) Is before Then Return
         TexListView.Items(slot).SubItems(2).Text = IO.Path.GetFileName(file)
         GlobalEvents.TexturesUpdated()
     End Sub

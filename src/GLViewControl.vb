@@ -79,6 +79,8 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
 
         ' if I don't do this, it throws System.MissingMethodException (??)
         Dim img As Bitmap = LoadBitmap(file)
+        ' LoadBitmap has already said why a picture can't be read; the slot keeps what it had.
+        If img Is Nothing Then Exit Sub
 
         ' next, assign the new texture
         BitmapsToDraw(slot) = img
