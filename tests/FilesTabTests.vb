@@ -27,6 +27,27 @@ Public Class FilesTabTests
     End Sub
 
     <Fact>
+    Public Sub OpenKeepsTheCurrentModelWhenAFileCantBeRead()
+        OnUI(Sub(form)
+                 Dim current As Model = TwoFrameModel()
+                 form.SetModel(current)
+                 Dim dir As String = TempDir()
+                 IO.File.WriteAllBytes(Path.Combine(dir, "bad_d.3d"), {1, 0, 3})
+                 form.tbDataFile.Text = Path.Combine(dir, "bad_d.3d")
+                 form.tbAnimFile.Text = Path.Combine(dir, "none_a.3d")
+                 Dim title As String = Nothing
+                 WhenShown(Of Form)(Sub(box)
+                                        title = box.Text
+                                        box.Close()
+                                    End Sub)
+                 Click(form.btnOpenU3D)
+                 Assert.Equal("Error", title)
+                 Assert.Same(current, CurModel)
+                 Assert.Same(current, GLView.ModelToDraw)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesWhatOpenReadsBack()
         OnUI(Sub(form)
                  Dim dir As String = TempDir()

@@ -58,11 +58,12 @@ Public Module UIThread
         Raise(target, "OnClick", EventArgs.Empty)
     End Sub
 
-    ' Runs the action on the first window of type T that opens, as a user would answer a dialog.
+    ' Runs the action on the first window of type T other than the main one that opens, as a
+    ' user would answer a dialog; under Mono a message box is such a window too.
     Public Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
         Dim timer As New System.Windows.Forms.Timer() With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim dialog As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   Dim dialog As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f IsNot MainWindow)
                                    If dialog Is Nothing OrElse Not dialog.Visible Then Return
                                    timer.Dispose()
                                    action(dialog)

@@ -29,6 +29,24 @@ Public Class UVTabTests
     End Class
 
     <Fact>
+    Public Sub ToolsSaySoAndChangeNothingWithNothingSelected()
+        OnUI(Sub(form)
+                 Prepare(form)
+                 CurModel.SetSelection(0, False)
+                 For Each tool As Button In {form.btnPanUp, form.btnScale, form.btnAlignX, form.btnGouraudToUV}
+                     Dim said As Boolean = False
+                     WhenShown(Of Form)(Sub(box)
+                                            said = True
+                                            box.Close()
+                                        End Sub)
+                     Click(tool)
+                     Assert.True(said, tool.Name & " said nothing")
+                 Next
+                 AssertUVs(0, 0, 1, 0, 0, 1)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AlignMapsTheShownPositionsAlongEachAxis()
         OnUI(Sub(form)
                  ' positions (0, 0, 0), (8, 0, 0), (0, 16, 4)
