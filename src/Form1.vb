@@ -363,7 +363,8 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
     End Sub
 
     Private Sub TexListView_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles TexListView.DragDrop
-        Dim item As ListViewItem = TexListView.GetItemAt(5, TexListView.PointToClient(New Point(e.X, e.Y)).Y)
+        Dim pos As Point = TexListView.PointToClient(New Point(e.X, e.Y))
+        Dim item As ListViewItem = TexListView.GetItemAt(pos.X, pos.Y)
         If item IsNot Nothing Then LoadTexture(item.Index, CType(e.Data.GetData(DataFormats.FileDrop), String())(0))
     End Sub
 
@@ -509,6 +510,8 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
         For i As Integer = 0 To CurModel.PolyList.Count - 1
             CurModel.SetSelection(CUInt(i), False)
         Next
+        ' the new triangle uses vertex 0, which a model with nothing opened has yet to get
+        If CurModel.VertCount = 0 Then CurModel.AllocVerts(1, 1)
         CurModel.PolyList.Add(New UnModel.Triangle With {.IsSelected = True})
         GlobalEvents.ModelUpdated()
         GlobalEvents.SelectionUpdated()
@@ -523,8 +526,8 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
 
     Private Sub btnFlipPoly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFlipPoly.Click
         If NothingSelected() Then Return
-        For i As UInteger = 0 To CUInt(CurModel.PolyList.Count - 1)
-            If CurModel.PolyList(CInt(i)).IsSelected Then
+        For i As Integer = 0 To CurModel.PolyList.Count - 1
+            If CurModel.PolyList(i).IsSelected Then
                 Dim second As UnModel.Wedge = CurModel.GetWedge(i, 2)
                 CurModel.SetWedge(i, 2, CurModel.GetWedge(i, 3))
                 CurModel.SetWedge(i, 3, second)
@@ -551,16 +554,16 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
     Private Sub btnVertMerge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVertMerge.Click
         Dim frame As UInteger = myGLView.FrameToDraw
         Dim lowest(CurModel.VertCount - 1) As UInteger
-        For v As UInteger = 0 To CUInt(CurModel.VertCount - 1)
+        For v As Integer = 0 To CurModel.VertCount - 1
             lowest(v) = v
-            For w As UInteger = 0 To v
+            For w As Integer = 0 To v
                 If CurModel.GetVert(frame, w) = CurModel.GetVert(frame, v) Then
                     lowest(v) = w
                     Exit For
                 End If
             Next
         Next
-        For t As UInteger = 0 To CUInt(CurModel.PolyList.Count - 1)
+        For t As Integer = 0 To CurModel.PolyList.Count - 1
             For n As Byte = 1 To 3
                 Dim wedge As UnModel.Wedge = CurModel.GetWedge(t, n)
                 wedge.Vert = lowest(wedge.Vert)
@@ -586,8 +589,8 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
     ' and the wedge, then tells the other windows; with nothing selected it says so
     Private Sub ChangeSelectedUVs(ByVal change As Func(Of UnModel.Triangle, UnModel.Wedge, UnModel.UV))
         If NothingSelected() Then Return
-        For t As UInteger = 0 To CUInt(CurModel.PolyList.Count - 1)
-            Dim tri As UnModel.Triangle = CurModel.PolyList(CInt(t))
+        For t As Integer = 0 To CurModel.PolyList.Count - 1
+            Dim tri As UnModel.Triangle = CurModel.PolyList(t)
             If tri.IsSelected Then
                 For n As Byte = 1 To 3
                     Dim wedge As UnModel.Wedge = CurModel.GetWedge(t, n)

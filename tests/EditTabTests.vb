@@ -29,6 +29,12 @@ Public Class EditTabTests
                  Assert.Equal({0UI, 0UI, 0UI}, {added.Vert1, added.Vert2, added.Vert3})
                  Assert.Equal(0, added.TextureNum)
                  Assert.Equal("4 vertices,  3 polygons", form.labVertPolyCount.Text)
+
+                 ' with nothing opened the triangle gets a vertex 0 to use, so the view can draw it
+                 form.SetModel(New Model())
+                 Click(form.btnAdd)
+                 Assert.Equal(1, CurModel.VertCount)
+                 StartTests.Render(form.myGLView)
              End Sub)
     End Sub
 
