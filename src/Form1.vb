@@ -213,14 +213,12 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
         myGLView = New GLViewControl()
         myGLView.Dock = DockStyle.Fill
         PanelGL.Controls.Add(myGLView)
-        SetModel(New UnModel.Model())
-
         For slot As Integer = 0 To NumTexSlots - 1
             TexListView.Items.Add(New ListViewItem(New String() {CStr(slot), "0", ""}))
         Next
         TexListView.ContextMenuStrip = TextureListContextMenu
         ViewOptions_CheckedChanged(Nothing, Nothing)
-        UpdateCounts()
+        SetModel(New UnModel.Model())
     End Sub
 
     ' makes the model the current one, shown in the view, and tells the other windows

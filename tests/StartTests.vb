@@ -79,6 +79,10 @@ Public Class StartTests
                  Assert.Equal(1UI, view.GetPolyUnderPoint(New Point(cx + 20, cy + 10)))
                  Assert.Equal(2UI, view.GetPolyUnderPoint(New Point(cx - 20, cy - 10)))
                  Assert.Equal(0UI, view.GetPolyUnderPoint(New Point(2, 2)))
+
+                 ' the top row of the view reads the top row of the picture
+                 form.SetModel(MakeModel({New Vector() {New Vector(-500, -500, 0), New Vector(500, -500, 0), New Vector(0, 500, 0)}}, Tri(0, 1, 2)))
+                 Assert.Equal(1UI, view.GetPolyUnderPoint(New Point(cx, 0)))
              End Sub)
     End Sub
 
