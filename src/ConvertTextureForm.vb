@@ -75,16 +75,20 @@ Public Class ConvertTextureForm
         Dim model2 As UnModel.Model = New UnModel.Model(tbDatafile2.Text, "")
 
         Dim srcBmp As Bitmap = GlobalStuff.LoadBitmap(tbTexture.Text)
+        ' LoadBitmap has already said why the texture can't be read; nothing is written.
+        If srcBmp Is Nothing Then Return
         Dim dstBmp As Bitmap = New Bitmap(CInt(nuWidth.Value), CInt(nuHeight.Value))
         Dim src As FastPixel = New FastPixel(srcBmp)
         Dim dst As FastPixel = New FastPixel(dstBmp)
         src.Lock()
         dst.Lock()
         ' Triangles are paired by index, so both models must list them in the same order. Extra
-        ' triangles in the longer list are skipped.
+        ' triangles in the longer list are skipped, and so are pairs whose triangle in data file 1
+        ' is on another slot than the Slot box's.
         For i As Integer = 0 To Math.Min(model.PolyList.Count, model2.PolyList.Count) - 1
             Dim p1 As UnModel.Triangle = model.PolyList(i)
             Dim p2 As UnModel.Triangle = model2.PolyList(i)
+            If p1.TextureNum <> nuSlot.Value Then Continue For
             DrawTriangle(src, dst, p1.UV1, p1.UV2, p1.UV3, p2.UV1, p2.UV2, p2.UV3)
         Next
         ' dst must be unlocked before dstBmp.Save, or the saved file lacks the drawn pixels.

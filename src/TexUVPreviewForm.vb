@@ -106,7 +106,7 @@ Partial Public Class TexUVPreviewForm
 			Dim g As Graphics = Graphics.FromImage(bmp)
 			' The export ignores the checkboxes: all triangles are drawn, with black lines and no
 			' texture.
-			RenderUVs(CByte(nuSlotNum.Value), params.Width, params.Height, False, g, Color.Black, Nothing)
+			RenderUVs(CByte(nuSlotNum.Value), params.Width, params.Height, True, g, Color.Black, Nothing)
 			bmp.Save(SaveUVsDlg.FileName)
 		End If
 	End Sub

@@ -89,24 +89,76 @@ Public Class ModelTests
         Assert.Equal(src.GetPixel(3, 3), dst.GetPixel(1, 2))
     End Sub
 
+    ' Data file 1 has a triangle on slot 0 over the lower-left half of the texture, and one on
+    ' slot 1 over the lower-right half; data file 2 puts both on the lower-left half.
     <Fact>
-    Public Sub UVWindowRendersTheOutlinesOfItsSlot()
+    Public Sub ConvertTextureDrawsOnlyThePairsOfItsSlot()
+        OnUI(Sub(form)
+                 Dim dir As String = TempDir()
+                 Dim lowerLeft As New Triangle With {.UV1 = New UV(0, 0), .UV2 = New UV(1, 0), .UV3 = New UV(0, 1)}
+                 Dim lowerRight As New Triangle With {.UV1 = New UV(1, 0), .UV2 = New UV(0, 0), .UV3 = New UV(1, 1), .TextureNum = 1}
+                 Dim frames As Vector()() = {New Vector() {New Vector(0, 0, 0)}}
+                 MakeModel(frames, lowerLeft, lowerRight).Save(Path.Combine(dir, "one_d.3d"), Path.Combine(dir, "one_a.3d"))
+                 MakeModel(frames, lowerLeft, lowerLeft).Save(Path.Combine(dir, "two_d.3d"), Path.Combine(dir, "two_a.3d"))
+                 Dim src As New Bitmap(4, 4, PixelFormat.Format32bppArgb)
+                 For y As Integer = 0 To 3
+                     For x As Integer = 0 To 3
+                         src.SetPixel(x, y, Color.FromArgb(255, x * 60, y * 60, 7))
+                     Next
+                 Next
+                 src.Save(Path.Combine(dir, "tex.png"), ImageFormat.Png)
+
+                 Dim window As New ConvertTextureForm()
+                 window.tbDatafile1.Text = Path.Combine(dir, "one_d.3d")
+                 window.tbDatafile2.Text = Path.Combine(dir, "two_d.3d")
+                 window.tbTexture.Text = Path.Combine(dir, "tex.png")
+                 window.nuWidth.Value = 4
+                 window.nuHeight.Value = 4
+                 ChooseFile(window.SaveTexDlg, Path.Combine(dir, "out.bmp"))
+                 Click(window.btnOK)
+                 Using result As New Bitmap(Path.Combine(dir, "out.bmp"))
+                     For Each p As Point In {New Point(0, 3), New Point(1, 2), New Point(0, 0)}
+                         Assert.Equal(src.GetPixel(p.X, p.Y).ToArgb(), result.GetPixel(p.X, p.Y).ToArgb())
+                     Next
+                 End Using
+
+                 ' a texture that isn't a picture: the error box, and nothing written
+                 IO.File.WriteAllText(Path.Combine(dir, "x.pcx"), "not a picture")
+                 window.tbTexture.Text = Path.Combine(dir, "x.pcx")
+                 Dim title As String = Nothing
+                 ChooseFile(window.SaveTexDlg, Path.Combine(dir, "none.bmp"), Sub() WhenShown(Of Form)(Sub(box)
+                                                                                                 title = box.Text
+                                                                                                 box.Close()
+                                                                                             End Sub))
+                 Click(window.btnOK)
+                 Assert.Equal("Error", title)
+                 Assert.False(IO.File.Exists(Path.Combine(dir, "none.bmp")))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UVWindowRenderWritesEveryTriangleOfItsSlot()
         OnUI(Sub(form)
                  Dim m As Model = MakeModel({New Vector() {New Vector(0, 0, 0)}},
                      New Triangle With {.UV1 = New UV(0.1, 0.1), .UV2 = New UV(0.9, 0.1), .UV3 = New UV(0.1, 0.9)},
                      New Triangle With {.UV1 = New UV(0.5, 0.5), .UV2 = New UV(0.9, 0.5), .UV3 = New UV(0.9, 0.9), .TextureNum = 1})
                  form.SetModel(m)
-                 Dim bmp As New Bitmap(100, 100)
-                 Using g As Graphics = Graphics.FromImage(bmp)
-                     g.Clear(Color.White)
-                     Dim window As New TexUVPreviewForm()
-                     window.RenderUVs(0, 100, 100, True, g, Color.Black, Nothing)
+                 Dim window As New TexUVPreviewForm()
+                 Dim file As String = Path.Combine(TempDir(), "uvs.png")
+                 ChooseFile(window.SaveUVsDlg, file)
+                 WhenShown(Of RenderUVForm)(Sub(dialog)
+                                                dialog.nuResX.Value = 100
+                                                dialog.nuResY.Value = 100
+                                                Click(dialog.btnOK)
+                                            End Sub)
+                 Click(window.btnRender)
+                 Using bmp As New Bitmap(file)
+                     ' nothing is selected; the edge from (0.1, 0.1) to (0.9, 0.1) lies on row 90
+                     Assert.True(StartTests.ColourNear(bmp, 50, 90, Color.Black))
+                     Assert.Equal(0, bmp.GetPixel(80, 40).A)
+                     ' slot 1's triangle is not drawn
+                     Assert.Equal(0, bmp.GetPixel(90, 30).A)
                  End Using
-                 ' the edge from (0.1, 0.1) to (0.9, 0.1) lies on row 90
-                 Assert.True(StartTests.ColourNear(bmp, 50, 90, Color.Black))
-                 Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(80, 40).ToArgb())
-                 ' slot 1's triangle is not drawn
-                 Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(90, 30).ToArgb())
              End Sub)
     End Sub
 

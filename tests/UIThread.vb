@@ -71,6 +71,22 @@ Public Module UIThread
         timer.Start()
     End Sub
 
+    ' Answers the program's file dialog, once it shows, as a user would: types the file name into
+    ' its name box and presses Save or Open (Mono's dialog keeps both in fields of its own), then
+    ' runs andThen, for a window that shows after the dialog.
+    Public Sub ChooseFile(ByVal dialog As FileDialog, ByVal file As String, Optional ByVal andThen As Action = Nothing)
+        Dim part As Func(Of String, Control) = Function(name) CType(GetType(FileDialog).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog), Control)
+        Dim timer As New System.Windows.Forms.Timer() With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   If Not part("fileNameComboBox").Visible Then Return
+                                   timer.Dispose()
+                                   part("fileNameComboBox").Text = file
+                                   Click(part("openSaveButton"))
+                                   If andThen IsNot Nothing Then andThen()
+                               End Sub
+        timer.Start()
+    End Sub
+
     ' A model of the given triangles (vertex numbers and texture slot) over these positions, one
     ' frame a list.
     Public Function MakeModel(ByVal frames As Vector()(), ByVal ParamArray tris As Triangle()) As Model
