@@ -294,7 +294,12 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
     End Sub
 
     Private Sub btnSaveU3D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveU3D.Click
-        If FilesChosen() Then CurModel.Save(tbDataFile.Text, tbAnimFile.Text)
+        If Not FilesChosen() Then Return
+        Try
+            CurModel.Save(tbDataFile.Text, tbAnimFile.Text)
+        Catch ex As Exception
+            MessageBox.Show("Can't save the model: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
     Private Sub btnSaveOBJ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveOBJ.Click
@@ -463,7 +468,10 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
         FrameTimer.Enabled = cbPlayAnim.Checked
         SubFrameTimer.Enabled = cbPlayAnim.Checked And cbSmoothAnim.Checked
         lastFrameTime = Environment.TickCount
-        If Not SubFrameTimer.Enabled And myGLView IsNot Nothing Then myGLView.SubFrameToDraw = 0
+        If Not SubFrameTimer.Enabled And myGLView IsNot Nothing Then
+            myGLView.SubFrameToDraw = 0
+            myGLView.Refresh()
+        End If
     End Sub
 
     Private Sub nuAnimFPS_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nuAnimFPS.ValueChanged
@@ -472,6 +480,8 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
 
     Private Sub FrameTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrameTimer.Tick
         lastFrameTime = Environment.TickCount
+        ' the new frame is drawn as it is, not blended towards the one after it
+        myGLView.SubFrameToDraw = 0
         tbarAnimFrame.Value = CInt((myGLView.FrameToDraw + 1) Mod Math.Max(1, CurModel.FrameCount))
     End Sub
 
@@ -548,7 +558,8 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
         GlobalEvents.ModelUpdated()
     End Sub
 
-    ' points each wedge at the lowest-numbered vertex in the same place in the shown frame
+    ' points each wedge at the lowest-numbered vertex in the same place in the shown frame; a
+    ' wedge whose vertex number is past the model's vertices stays as it is
     Private Sub btnVertMerge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVertMerge.Click
         Dim frame As UInteger = myGLView.FrameToDraw
         Dim lowest(CurModel.VertCount - 1) As UInteger
@@ -564,7 +575,7 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
         For t As Integer = 0 To CurModel.PolyList.Count - 1
             For n As Byte = 1 To 3
                 Dim wedge As UnModel.Wedge = CurModel.GetWedge(t, n)
-                wedge.Vert = lowest(wedge.Vert)
+                If wedge.Vert < CurModel.VertCount Then wedge.Vert = lowest(wedge.Vert)
                 CurModel.SetWedge(t, n, wedge)
             Next
         Next

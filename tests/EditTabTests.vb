@@ -94,4 +94,15 @@ Public Class EditTabTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub FixSeamsLeavesAVertexNumberPastTheModelsVertices()
+        OnUI(Sub(form)
+                 Dim m As Model = MakeModel({New Vector() {New Vector(0, 0, 0), New Vector(8, 0, 0), New Vector(0, 0, 0)}}, Tri(2, 1, 20))
+                 form.SetModel(m)
+                 form.tbarAnimFrame.Value = 0
+                 Click(form.btnVertMerge)
+                 Assert.Equal({0UI, 1UI, 20UI}, {CurModel.PolyList(0).Vert1, CurModel.PolyList(0).Vert2, CurModel.PolyList(0).Vert3})
+             End Sub)
+    End Sub
+
 End Class

@@ -63,6 +63,26 @@ Public Class FilesTabTests
     End Sub
 
     <Fact>
+    Public Sub SaveIntoAMissingFolderSaysSoAndKeepsTheModel()
+        OnUI(Sub(form)
+                 Dim current As Model = TwoFrameModel()
+                 form.SetModel(current)
+                 Dim dir As String = TempDir()
+                 form.tbDataFile.Text = Path.Combine(dir, "x_d.3d")
+                 form.tbAnimFile.Text = Path.Combine(dir, "nodir", "x_a.3d")
+                 Dim title As String = Nothing
+                 WhenShown(Of Form)(Sub(box)
+                                        title = box.Text
+                                        box.Close()
+                                    End Sub)
+                 Click(form.btnSaveU3D)
+                 Assert.Equal("Error", title)
+                 Assert.Same(current, CurModel)
+                 Assert.Equal(3, CurModel.PolyList.Count)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveCurrentFrameWritesThePositionsOfTheShownFrame()
         OnUI(Sub(form)
                  form.SetModel(TwoFrameModel())

@@ -11,7 +11,7 @@ Public Class StartTests
                  Assert.Equal(7, form.TabControl1.TabPages.Count)
                  Assert.Equal(9, form.TexListView.Items.Count)
                  Assert.Same(form.myGLView, GLView)
-                 Assert.StartsWith("Imports an .obj file", Global.U3Dbinread.My.Resources.ObjImportHelp)
+                 Assert.StartsWith("Makes a model of .obj files", Global.U3Dbinread.My.Resources.ObjImportHelp)
              End Sub)
     End Sub
 

@@ -120,9 +120,13 @@ Public Class ViewTabTests
                  Threading.Thread.Sleep(30)
                  Raise(form.SubFrameTimer, "OnTick", EventArgs.Empty)
                  Dim subFrame As Single = GLView.SubFrameToDraw
+                 ' the next frame is drawn from its own pose, not blended nearly to the one after it
+                 Raise(form.FrameTimer, "OnTick", EventArgs.Empty)
+                 Dim atFrameChange As Single = GLView.SubFrameToDraw
                  form.cbPlayAnim.Checked = False
                  form.nuAnimFPS.Value = 20
                  Assert.InRange(subFrame, 0.01F, 1.0F)
+                 Assert.Equal(0.0F, atFrameChange)
                  Assert.Equal(0.0F, GLView.SubFrameToDraw)
                  Assert.False(form.FrameTimer.Enabled Or form.SubFrameTimer.Enabled)
              End Sub)

@@ -86,7 +86,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Imports an .obj file to the currently placed mesh. See the manual for more information..
+        '''  Looks up a localized string similar to Makes a model of .obj files, one file a frame. Every file must have the vertices of the first, whose polygons and UVs the model takes. [rest of string was truncated]";.
         '''</summary>
         Friend ReadOnly Property ObjImportHelp() As String
             Get
