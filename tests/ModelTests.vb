@@ -57,14 +57,20 @@ Public Class ModelTests
         Assert.Equal(0, uvOnly.FrameCount)
     End Sub
 
-    <Fact>
-    Public Sub ConvertTextureCopiesATriangleBetweenBitmaps()
-        Dim src As New Bitmap(4, 4, PixelFormat.Format32bppArgb)
+    ' A 4 x 4 picture whose every pixel has a colour of its own.
+    Private Shared Function Gradient() As Bitmap
+        Dim bmp As New Bitmap(4, 4, PixelFormat.Format32bppArgb)
         For y As Integer = 0 To 3
             For x As Integer = 0 To 3
-                src.SetPixel(x, y, Color.FromArgb(255, x * 60, y * 60, 7))
+                bmp.SetPixel(x, y, Color.FromArgb(255, x * 60, y * 60, 7))
             Next
         Next
+        Return bmp
+    End Function
+
+    <Fact>
+    Public Sub ConvertTextureCopiesATriangleBetweenBitmaps()
+        Dim src As Bitmap = Gradient()
         Dim dst As New Bitmap(4, 4, PixelFormat.Format32bppArgb)
         Dim draw As MethodInfo = GetType(ConvertTextureForm).GetMethod("DrawTriangle", BindingFlags.Instance Or BindingFlags.NonPublic)
         Dim srcPixels As New FastPixel(src), dstPixels As New FastPixel(dst)
@@ -100,12 +106,7 @@ Public Class ModelTests
                  Dim frames As Vector()() = {New Vector() {New Vector(0, 0, 0)}}
                  MakeModel(frames, lowerLeft, lowerRight).Save(Path.Combine(dir, "one_d.3d"), Path.Combine(dir, "one_a.3d"))
                  MakeModel(frames, lowerLeft, lowerLeft).Save(Path.Combine(dir, "two_d.3d"), Path.Combine(dir, "two_a.3d"))
-                 Dim src As New Bitmap(4, 4, PixelFormat.Format32bppArgb)
-                 For y As Integer = 0 To 3
-                     For x As Integer = 0 To 3
-                         src.SetPixel(x, y, Color.FromArgb(255, x * 60, y * 60, 7))
-                     Next
-                 Next
+                 Dim src As Bitmap = Gradient()
                  src.Save(Path.Combine(dir, "tex.png"), ImageFormat.Png)
 
                  Dim window As New ConvertTextureForm()
