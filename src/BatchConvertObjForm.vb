@@ -15,6 +15,11 @@ Public Class BatchConvertObjForm
 
         Dim i As Integer
 
+        If tbOutput.Text = "" AndAlso lbModels.Items.Count > 0 Then
+            MessageBox.Show("Choose an output folder first.", "Error")
+            Return
+        End If
+
         ' An exception from one file stops the batch, and files already written are kept.
         For i = 0 To lbModels.Items.Count - 1
             ProcessFile(CStr(lbModels.Items(i)), groupTreatment, tbOutput.Text)
@@ -48,7 +53,7 @@ Public Class BatchConvertObjForm
         Dim v As UnModel.Vector
 
         ' maxs starts at +infinity and keeps the smallest coordinate on each axis, while mins
-        ' keeps the largest. With no vertices both stay infinite.
+        ' keeps the largest. With no vertices both are set to 0 below.
         Dim maxs As New UnModel.Vector(Single.PositiveInfinity, Single.PositiveInfinity, Single.PositiveInfinity)
         Dim mins As New UnModel.Vector(Single.NegativeInfinity, Single.NegativeInfinity, Single.NegativeInfinity)
 
@@ -60,6 +65,7 @@ Public Class BatchConvertObjForm
             If (v.Y > mins.Y) Then mins.Y = v.Y
             If (v.Z > mins.Z) Then mins.Z = v.Z
         Next
+        If obj.VertexList.Count = 0 Then maxs = New UnModel.Vector(0, 0, 0) : mins = maxs
 
         Dim trans As UnModel.Vector
 
@@ -70,8 +76,13 @@ Public Class BatchConvertObjForm
         trans.Z = -(maxs.Z + mins.Z) / 2
 
         ' Each axis span maps onto 254 units, so coordinates fall in -127..127. In the example,
-        ' 254/8 = 31.75, and 6 becomes (6-2)*31.75 = 127.
-        Dim scale As UnModel.Vector = New UnModel.Vector(254, 254, 254) / (mins - maxs)
+        ' 254/8 = 31.75, and 6 becomes (6-2)*31.75 = 127. A flat axis keeps scale 1, as its
+        ' coordinates are all 0 once centred.
+        Dim span As UnModel.Vector = mins - maxs
+        If span.X = 0 Then span.X = 254
+        If span.Y = 0 Then span.Y = 254
+        If span.Z = 0 Then span.Z = 254
+        Dim scale As UnModel.Vector = New UnModel.Vector(254, 254, 254) / span
 
         Dim m As UnModel.Model = New UnModel.Model
 

@@ -95,6 +95,8 @@ Public Class ConvertTextureForm
         src.Unlock(False)
         dst.Unlock(True)
         dstBmp.Save(SaveTexDlg.FileName, Imaging.ImageFormat.Bmp)
+        srcBmp.Dispose()
+        dstBmp.Dispose()
     End Sub
 
     Private Sub btnDatafile1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDatafile1.Click

@@ -82,7 +82,8 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
         ' LoadBitmap has already said why a picture can't be read; the slot keeps what it had.
         If img Is Nothing Then Exit Sub
 
-        ' next, assign the new texture
+        ' next, assign the new texture, releasing the bitmap it replaces
+        If Not BitmapsToDraw(slot) Is Nothing Then BitmapsToDraw(slot).Dispose()
         BitmapsToDraw(slot) = img
         ' release the current texture
         If Not TexturesToDraw(slot) Is Nothing Then
@@ -93,7 +94,7 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
         ' Binding first makes the following glTexParameteri calls apply to this texture.
         TexturesToDraw(slot).Bind()
         ' bind the texture and set its filtering attributes, without enabling texturing
-        OpenGL.glTexParameteri(GL_TEXTURE_2D, GL_TEXTURE_MIN_FILTER, GL_LINEAR_MIPMAP_LINEAR) 'bilinear filtering
+        OpenGL.glTexParameteri(GL_TEXTURE_2D, GL_TEXTURE_MIN_FILTER, GL_LINEAR) 'bilinear filtering
         OpenGL.glTexParameteri(GL_TEXTURE_2D, GL_TEXTURE_MAG_FILTER, GL_LINEAR)
 
         ' disable textures

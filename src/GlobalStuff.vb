@@ -28,7 +28,7 @@ Public Module GlobalStuff
     Public Sub SaveOBJ(ByVal model As Model, ByVal file As String, Optional ByVal SwapYZ As Boolean = False, Optional ByVal frame As UInt32 = 0)
         ' FileMode.Create truncates an existing file, and FileShare.Read lets other readers open
         ' it while it is written.
-        Dim strm As New System.IO.StreamWriter(New System.IO.FileStream(file, IO.FileMode.Create, IO.FileAccess.ReadWrite, IO.FileShare.Read))
+        Using strm As New System.IO.StreamWriter(New System.IO.FileStream(file, IO.FileMode.Create, IO.FileAccess.ReadWrite, IO.FileShare.Read))
         ' Lines end with LF only, not CRLF.
         strm.NewLine = vbLf
 
@@ -65,7 +65,7 @@ Public Module GlobalStuff
                            " " & CStr(model.PolyList.Item(i).Vert3 + 1) & "/" & CStr(i * 3 + 3))
         Next
 
-        strm.Close()
+        End Using
     End Sub
 
     ' returns TRUE if none are selected

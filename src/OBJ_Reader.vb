@@ -9,8 +9,8 @@ Public Class OBJ
     Public Sub New(ByVal file As String)
         Dim group As Integer
         Dim groupname As String = ""
-        Dim x As New IO.StreamReader(New IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read))
-        Do
+        Using x As New IO.StreamReader(New IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read))
+        Do While x.EndOfStream = False
             Dim line As String = x.ReadLine
             If line.StartsWith("v ") Then
                 Dim vert As New Vector
@@ -54,8 +54,8 @@ Public Class OBJ
                 groupname = line.Substring(2)
                 group += 1
             End If
-        Loop While x.EndOfStream = False
-        x.Close()
+        Loop
+        End Using
     End Sub
 
     Function GetUV(ByVal index As Integer) As UV

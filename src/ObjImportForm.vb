@@ -64,8 +64,10 @@ Public Class ObjImportForm
                 If v.Z > zMax Then zMax = v.Z
             Next
         Next
+        ' With no vertices, as when every frame is removed, the bounds go back to 0.
+        If Double.IsInfinity(xMin) Then xMin = 0 : yMin = 0 : zMin = 0 : xMax = 0 : yMax = 0 : zMax = 0
         'Textures
-        If Frames(0).UVList.Count > 0 Then
+        If Frames.Count > 0 AndAlso Frames(0).UVList.Count > 0 Then
             For Each uv As UV In Frames(0).UVList
                 If uv.U < uMin Then uMin = uv.U
                 If uv.V < vMin Then vMin = uv.V
@@ -91,8 +93,8 @@ Public Class ObjImportForm
         lbUMax.Text = CStr(uMax)
         lbVMax.Text = CStr(vMax)
         'Counts
-        lbVerts.Text = CStr(Frames(0).VertexList.Count)
-        lbPolys.Text = CStr(Frames(0).PolyList.Count)
+        lbVerts.Text = CStr(If(Frames.Count > 0, Frames(0).VertexList.Count, 0))
+        lbPolys.Text = CStr(If(Frames.Count > 0, Frames(0).PolyList.Count, 0))
     End Sub
 
     Public Function ShowWindow() As Model
@@ -118,8 +120,8 @@ Public Class ObjImportForm
         Model.AllocVerts(CUInt(Frames.Count), CUInt(Frames(0).VertexList.Count))
         For i1 As Integer = 0 To Frames.Count - 1
             ' Every frame is read up to frame 0's vertex count; AddFile only warns when counts
-            ' differ.
-            For i2 As Integer = 0 To Frames(0).VertexList.Count - 1
+            ' differ, and a shorter frame leaves its missing vertices at 0.
+            For i2 As Integer = 0 To Math.Min(Frames(0).VertexList.Count, Frames(i1).VertexList.Count) - 1
                 ' The move is added before scaling, so move values are in the file's original
                 ' units.
                 Model.SetVert(CUInt(i1), CUInt(i2), (Frames(i1).VertexList(i2) + translate) * scale)
@@ -129,6 +131,10 @@ Public Class ObjImportForm
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        If Frames.Count = 0 Then
+            MessageBox.Show("There are no frames to import. Add at least one .obj file.", "Error")
+            Return
+        End If
         GenerateModel()
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
@@ -172,8 +178,8 @@ Public Class ObjImportForm
         z2t = zMax + cz
         'Find maxAbs
         t = MaxAbs(x1t, y1t, z1t, x2t, y2t, z2t)
-        'Set parameters
-        nuScaleOverall.Value = CDec((1 / (t)) * CDbl(Decimal.Subtract(128D, nuFitMargin.Value)))
+        'Set parameters; with nothing loaded there is no size to fit, and the scale stays
+        If t > 0 Then nuScaleOverall.Value = CDec((1 / (t)) * CDbl(Decimal.Subtract(128D, nuFitMargin.Value)))
         nuMoveX.Value = CDec(cx)
         nuMoveY.Value = CDec(cy)
         nuMoveZ.Value = CDec(cz)
@@ -199,8 +205,8 @@ Public Class ObjImportForm
         'Find Max absolute value
         mul = MaxAbs(xMin + CDbl(cx), yMin + CDbl(cy), zMin + CDbl(cz), _
                        xMax + CDbl(cx), yMax + CDbl(cy), zMax + CDbl(cz))
-        'Set parameter
-        nuScaleOverall.Value = CDec((1 / mul) * CDbl(Decimal.Subtract(128D, nuFitMargin.Value)))
+        'Set parameter; with nothing loaded there is no size to fit, and the scale stays
+        If mul > 0 Then nuScaleOverall.Value = CDec((1 / mul) * CDbl(Decimal.Subtract(128D, nuFitMargin.Value)))
     End Sub
 
     Private Sub btnMoveScaleToFit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveScaleToFit.Click

@@ -102,12 +102,12 @@ Partial Public Class TexUVPreviewForm
 		Dim params As UVRenderParams
 		If SaveUVsDlg.ShowDialog = Windows.Forms.DialogResult.OK AndAlso _
 				RenderUVForm.ShowDialog(params) = Windows.Forms.DialogResult.OK Then
-			Dim bmp As New Bitmap(params.Width, params.Height)
-			Dim g As Graphics = Graphics.FromImage(bmp)
+			Using bmp As New Bitmap(params.Width, params.Height), g As Graphics = Graphics.FromImage(bmp)
 			' The export ignores the checkboxes: all triangles are drawn, with black lines and no
 			' texture.
 			RenderUVs(CByte(nuSlotNum.Value), params.Width, params.Height, True, g, Color.Black, Nothing)
 			bmp.Save(SaveUVsDlg.FileName)
+			End Using
 		End If
 	End Sub
 

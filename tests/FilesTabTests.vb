@@ -1,3 +1,4 @@
+Imports System.Reflection
 Public Class FilesTabTests
 
     Private Shared Function TwoFrameModel() As Model
@@ -142,12 +143,55 @@ Public Class FilesTabTests
     End Sub
 
     <Fact>
+    Public Sub ImportFormCopesWithNoFramesAndAShortFrame()
+        OnUI(Sub(form)
+                 Dim dialog As New ObjImportForm()
+                 ' with nothing added, the fit buttons keep the scale and OK says there is nothing
+                 Click(dialog.btnScaleToFit)
+                 Click(dialog.btnMoveScaleToFit)
+                 Assert.Equal(1D, dialog.nuScaleOverall.Value)
+                 Dim title As String = Nothing
+                 WhenShown(Of Form)(Sub(box)
+                                        title = box.Text
+                                        box.Close()
+                                    End Sub)
+                 Click(dialog.btnOK)
+                 Assert.Equal("Error", title)
+                 Assert.NotEqual(DialogResult.OK, dialog.DialogResult)
+
+                 ' a second frame one vertex short: past the warning, its missing vertex stays at 0
+                 Dim shortFrame As String = Path.Combine(TempDir(), "short.obj")
+                 IO.File.WriteAllText(shortFrame, "v 0 0 0" & vbLf & "v 4 0 0" & vbLf & "v 4 4 0" & vbLf)
+                 dialog.AddFile(WriteObj())
+                 WhenShown(Of Form)(Sub(box) box.Close())
+                 dialog.AddFile(shortFrame)
+                 dialog.RefreshInfo()
+                 Click(dialog.btnOK)
+                 Dim made As Model = CType(GetType(ObjImportForm).GetField("Model", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog), Model)
+                 Assert.True(made.GetVert(1, 1) = New Vector(4, 0, 0))
+                 Assert.True(made.GetVert(1, 3) = New Vector(0, 0, 0))
+
+                 ' removing every frame brings back the counts and bounds of none
+                 dialog.RemoveFile(1)
+                 dialog.RemoveFile(0)
+                 Assert.Equal("0", dialog.lbVerts.Text)
+                 Assert.Equal("0", dialog.lbXMin.Text)
+                 Click(dialog.btnMoveScaleToFit)
+                 Assert.Equal(0D, dialog.nuMoveX.Value)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BatchConvertWritesDataAnimationAndScriptFiles()
         OnUI(Sub(form)
                  Dim obj As String = WriteObj()
                  Dim outDir As String = TempDir()
+                 ' a triangle flat along Z
+                 Dim flat As String = Path.Combine(TempDir(), "flat.obj")
+                 IO.File.WriteAllText(flat, "v 0 0 0" & vbLf & "v 2 0 0" & vbLf & "v 2 2 0" & vbLf & "f 1 2 3" & vbLf)
                  WhenShown(Of BatchConvertObjForm)(Sub(dialog)
                                                        dialog.lbModels.Items.Add(obj)
+                                                       dialog.lbModels.Items.Add(flat)
                                                        dialog.tbOutput.Text = outDir
                                                        Click(dialog.OK_Button)
                                                    End Sub)
@@ -157,6 +201,9 @@ Public Class FilesTabTests
                  Assert.Equal(2, converted.PolyList.Count)
                  Assert.Equal(4, converted.VertCount)
                  Assert.Contains("MESH IMPORT MESH=""quad""", IO.File.ReadAllText(Path.Combine(outDir, "quad.uc")))
+                 Dim flatModel As New Model(Path.Combine(outDir, "flat_d.3d"), Path.Combine(outDir, "flat_a.3d"))
+                 Assert.True(flatModel.GetVert(0, 2) = New Vector(127, 127, 0))
+                 Assert.Contains(" Y=0.1 Z=", IO.File.ReadAllText(Path.Combine(outDir, "flat.uc")))
              End Sub)
     End Sub
 

@@ -39,7 +39,6 @@ Namespace Global.CsGL.OpenGL
         Public Const GL_LINEAR_MIPMAP_LINEAR As UInteger = &H2703
         Public Const GL_TEXTURE_MAG_FILTER As UInteger = &H2800
         Public Const GL_TEXTURE_MIN_FILTER As UInteger = &H2801
-        Public Const GL_GENERATE_MIPMAP As UInteger = &H8191
         Public Const GL_DEPTH_BUFFER_BIT As UInteger = &H100
         Public Const GL_COLOR_BUFFER_BIT As UInteger = &H4000
 

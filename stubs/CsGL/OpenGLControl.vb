@@ -79,12 +79,11 @@ Namespace Global.CsGL.OpenGL
 
         Private _id As UInteger
 
-        ' Uploads the bitmap bottom row first, so V grows upwards as in the UV window; mipmaps are
-        ' made with it, so any minifying filter finds the texture complete.
+        ' Uploads the bitmap bottom row first, so V grows upwards as in the UV window. NoMipMap
+        ' makes level 0 alone, so only a filter without mipmaps finds the texture complete.
         Public Sub New(ByVal image As Bitmap, ByVal type As Tex2DType)
             GL.glGenTextures(1, _id)
             GL.glBindTexture(GL.GL_TEXTURE_2D, _id)
-            GL.glTexParameteri(GL.GL_TEXTURE_2D, GL.GL_GENERATE_MIPMAP, 1)
             Using flipped As Bitmap = image.Clone(New Rectangle(0, 0, image.Width, image.Height), PixelFormat.Format32bppArgb)
                 flipped.RotateFlip(RotateFlipType.RotateNoneFlipY)
                 Dim data As BitmapData = flipped.LockBits(New Rectangle(0, 0, flipped.Width, flipped.Height), ImageLockMode.ReadOnly, PixelFormat.Format32bppArgb)
