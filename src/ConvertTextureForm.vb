@@ -51,6 +51,8 @@ Public Class ConvertTextureForm
         endY = Math.Min(endY, bmpHeight - 1)
 
         Dim divider As Double = (y2 - y3) * (x1 - x3) + (x3 - x2) * (y1 - y3)
+        ' A triangle whose corners lie on one line covers no area and has no weights to share.
+        If divider = 0 Then Return
         Dim sum As PointF
 
         For x As Integer = startX To endX

@@ -93,6 +93,15 @@ Public Class ModelTests
         srcPixels.Unlock(False)
         dstPixels.Unlock(True)
         Assert.Equal(src.GetPixel(3, 3), dst.GetPixel(1, 2))
+
+        ' a destination triangle whose corners lie on one line draws nothing
+        Dim before As Color = dst.GetPixel(1, 3)
+        dstPixels.Lock()
+        srcPixels.Lock()
+        draw.Invoke(New ConvertTextureForm(), {srcPixels, dstPixels, New UV(0, 0), New UV(1, 0), New UV(0, 1), New UV(0, 0), New UV(0.5, 0.5), New UV(1, 1)})
+        srcPixels.Unlock(False)
+        dstPixels.Unlock(True)
+        Assert.Equal(before, dst.GetPixel(1, 3))
     End Sub
 
     ' Data file 1 has a triangle on slot 0 over the lower-left half of the texture, and one on
