@@ -36,7 +36,6 @@ Namespace Global.CsGL.OpenGL
         Public Const GL_SMOOTH As UInteger = &H1D01
         Public Const GL_NEAREST As UInteger = &H2600
         Public Const GL_LINEAR As UInteger = &H2601
-        Public Const GL_LINEAR_MIPMAP_LINEAR As UInteger = &H2703
         Public Const GL_TEXTURE_MAG_FILTER As UInteger = &H2800
         Public Const GL_TEXTURE_MIN_FILTER As UInteger = &H2801
         Public Const GL_DEPTH_BUFFER_BIT As UInteger = &H100
