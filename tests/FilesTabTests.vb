@@ -36,13 +36,7 @@ Public Class FilesTabTests
                  IO.File.WriteAllBytes(Path.Combine(dir, "bad_d.3d"), {1, 0, 3})
                  form.tbDataFile.Text = Path.Combine(dir, "bad_d.3d")
                  form.tbAnimFile.Text = Path.Combine(dir, "none_a.3d")
-                 Dim title As String = Nothing
-                 WhenShown(Of Form)(Sub(box)
-                                        title = box.Text
-                                        box.Close()
-                                    End Sub)
-                 Click(form.btnOpenU3D)
-                 Assert.Equal("Error", title)
+                 Assert.Equal("Error", TitleOfBoxShownBy(Sub() Click(form.btnOpenU3D)))
                  Assert.Same(current, CurModel)
                  Assert.Same(current, GLView.ModelToDraw)
              End Sub)
@@ -71,13 +65,7 @@ Public Class FilesTabTests
                  Dim dir As String = TempDir()
                  form.tbDataFile.Text = Path.Combine(dir, "x_d.3d")
                  form.tbAnimFile.Text = Path.Combine(dir, "nodir", "x_a.3d")
-                 Dim title As String = Nothing
-                 WhenShown(Of Form)(Sub(box)
-                                        title = box.Text
-                                        box.Close()
-                                    End Sub)
-                 Click(form.btnSaveU3D)
-                 Assert.Equal("Error", title)
+                 Assert.Equal("Error", TitleOfBoxShownBy(Sub() Click(form.btnSaveU3D)))
                  Assert.Same(current, CurModel)
                  Assert.Equal(3, CurModel.PolyList.Count)
              End Sub)
@@ -150,21 +138,14 @@ Public Class FilesTabTests
                  Click(dialog.btnScaleToFit)
                  Click(dialog.btnMoveScaleToFit)
                  Assert.Equal(1D, dialog.nuScaleOverall.Value)
-                 Dim title As String = Nothing
-                 WhenShown(Of Form)(Sub(box)
-                                        title = box.Text
-                                        box.Close()
-                                    End Sub)
-                 Click(dialog.btnOK)
-                 Assert.Equal("Error", title)
+                 Assert.Equal("Error", TitleOfBoxShownBy(Sub() Click(dialog.btnOK)))
                  Assert.NotEqual(DialogResult.OK, dialog.DialogResult)
 
                  ' a second frame one vertex short: past the warning, its missing vertex stays at 0
                  Dim shortFrame As String = Path.Combine(TempDir(), "short.obj")
                  IO.File.WriteAllText(shortFrame, "v 0 0 0" & vbLf & "v 4 0 0" & vbLf & "v 4 4 0" & vbLf)
                  dialog.AddFile(WriteObj())
-                 WhenShown(Of Form)(Sub(box) box.Close())
-                 dialog.AddFile(shortFrame)
+                 Assert.Equal("Warning", TitleOfBoxShownBy(Sub() dialog.AddFile(shortFrame)))
                  dialog.RefreshInfo()
                  Click(dialog.btnOK)
                  Dim made As Model = CType(GetType(ObjImportForm).GetField("Model", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog), Model)

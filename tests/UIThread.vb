@@ -71,6 +71,18 @@ Public Module UIThread
         timer.Start()
     End Sub
 
+    ' Does the action and answers the message box that it shows, as a user would: gives the box's
+    ' title, or Nothing where no box showed.
+    Public Function TitleOfBoxShownBy(ByVal action As Action) As String
+        Dim title As String = Nothing
+        WhenShown(Of Form)(Sub(box)
+                               title = box.Text
+                               box.Close()
+                           End Sub)
+        action()
+        Return title
+    End Function
+
     ' Answers the program's file dialog, once it shows, as a user would: types the file name into
     ' its name box and presses Save or Open (Mono's dialog keeps both in fields of its own), then
     ' runs andThen, for a window that shows after the dialog.

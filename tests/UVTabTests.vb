@@ -34,13 +34,7 @@ Public Class UVTabTests
                  Prepare(form)
                  CurModel.SetSelection(0, False)
                  For Each tool As Button In {form.btnPanUp, form.btnScale, form.btnAlignX, form.btnGouraudToUV}
-                     Dim said As Boolean = False
-                     WhenShown(Of Form)(Sub(box)
-                                            said = True
-                                            box.Close()
-                                        End Sub)
-                     Click(tool)
-                     Assert.True(said, tool.Name & " said nothing")
+                     Assert.True(TitleOfBoxShownBy(Sub() Click(tool)) IsNot Nothing, tool.Name & " said nothing")
                  Next
                  AssertUVs(0, 0, 1, 0, 0, 1)
              End Sub)
