@@ -52,20 +52,19 @@ Public Class BatchConvertObjForm
         Dim i As Integer
         Dim v As UnModel.Vector
 
-        ' maxs starts at +infinity and keeps the smallest coordinate on each axis, while mins
-        ' keeps the largest. With no vertices both are set to 0 below.
-        Dim maxs As New UnModel.Vector(Single.PositiveInfinity, Single.PositiveInfinity, Single.PositiveInfinity)
-        Dim mins As New UnModel.Vector(Single.NegativeInfinity, Single.NegativeInfinity, Single.NegativeInfinity)
+        Dim mins As New UnModel.Vector(Single.PositiveInfinity, Single.PositiveInfinity, Single.PositiveInfinity)
+        Dim maxs As New UnModel.Vector(Single.NegativeInfinity, Single.NegativeInfinity, Single.NegativeInfinity)
 
         For Each v In obj.VertexList
-            If (v.X < maxs.X) Then maxs.X = v.X
-            If (v.Y < maxs.Y) Then maxs.Y = v.Y
-            If (v.Z < maxs.Z) Then maxs.Z = v.Z
-            If (v.X > mins.X) Then mins.X = v.X
-            If (v.Y > mins.Y) Then mins.Y = v.Y
-            If (v.Z > mins.Z) Then mins.Z = v.Z
+            If (v.X < mins.X) Then mins.X = v.X
+            If (v.Y < mins.Y) Then mins.Y = v.Y
+            If (v.Z < mins.Z) Then mins.Z = v.Z
+            If (v.X > maxs.X) Then maxs.X = v.X
+            If (v.Y > maxs.Y) Then maxs.Y = v.Y
+            If (v.Z > maxs.Z) Then maxs.Z = v.Z
         Next
-        If obj.VertexList.Count = 0 Then maxs = New UnModel.Vector(0, 0, 0) : mins = maxs
+        ' With no vertices the bounds are 0.
+        If obj.VertexList.Count = 0 Then mins = New UnModel.Vector(0, 0, 0) : maxs = mins
 
         Dim trans As UnModel.Vector
 
@@ -78,7 +77,7 @@ Public Class BatchConvertObjForm
         ' Each axis span maps onto 254 units, so coordinates fall in -127..127. In the example,
         ' 254/8 = 31.75, and 6 becomes (6-2)*31.75 = 127. A flat axis keeps scale 1, as its
         ' coordinates are all 0 once centred.
-        Dim span As UnModel.Vector = mins - maxs
+        Dim span As UnModel.Vector = maxs - mins
         If span.X = 0 Then span.X = 254
         If span.Y = 0 Then span.Y = 254
         If span.Z = 0 Then span.Z = 254
