@@ -111,11 +111,11 @@ Public Class EditForm
                 End If
                 ' The masked Byte becomes True when nonzero. For example, &H93 And &H10 gives
                 ' &H10, so True.
-                SetB(fullbright, currType And &H10)
-                SetB(nocurvy, currType And &H20)
-                SetB(envmap, currType And &H40)
-                SetB(nosmooth, currType And &H80)
-                SetB(weaptri, currType And &H8)
+                SetB(fullbright, currType And UnModel.PolyFlags.FullBright)
+                SetB(nocurvy, currType And UnModel.PolyFlags.NoCurvy)
+                SetB(envmap, currType And UnModel.PolyFlags.EnvMap)
+                SetB(nosmooth, currType And UnModel.PolyFlags.NoSmooth)
+                SetB(weaptri, currType And UnModel.PolyFlags.WeaponTri)
             End If
         Next
 
@@ -130,15 +130,15 @@ Public Class EditForm
             ' With no selection firstType stays 0, so Normal gets checked. Types 5 to 7 match no
             ' case and leave the buttons as they were.
             Select Case firstType
-                Case 0
+                Case UnModel.PolyFlags.Normal
                     rbTypeNormal.Checked = True
-                Case 1
+                Case UnModel.PolyFlags.NTwoSided
                     rbType2sided.Checked = True
-                Case 2
+                Case UnModel.PolyFlags.Translucent
                     rbTypeTransl.Checked = True
-                Case 3
+                Case UnModel.PolyFlags.Masked
                     rbTypeMasked.Checked = True
-                Case 4
+                Case UnModel.PolyFlags.Modulated
                     rbTypeModul.Checked = True
             End Select
         End If
@@ -201,22 +201,22 @@ Public Class EditForm
                     ' Translucent becomes &H90 Or 2 = &H92.
                     o.PolyType = o.PolyType And Not 7
                     If rbTypeNormal.Checked Then
-                        o.PolyType = o.PolyType Or 0
+                        o.PolyType = o.PolyType Or UnModel.PolyFlags.Normal
                     ElseIf rbType2sided.Checked Then
-                        o.PolyType = o.PolyType Or 1
+                        o.PolyType = o.PolyType Or UnModel.PolyFlags.NTwoSided
                     ElseIf rbTypeTransl.Checked Then
-                        o.PolyType = o.PolyType Or 2
+                        o.PolyType = o.PolyType Or UnModel.PolyFlags.Translucent
                     ElseIf rbTypeMasked.Checked Then
-                        o.PolyType = o.PolyType Or 3
+                        o.PolyType = o.PolyType Or UnModel.PolyFlags.Masked
                     ElseIf rbTypeModul.Checked Then
-                        o.PolyType = o.PolyType Or 4
+                        o.PolyType = o.PolyType Or UnModel.PolyFlags.Modulated
                     End If
                 End If
-                SetFlag(o.PolyType, &H10, cbFullBright)
-                SetFlag(o.PolyType, &H20, cbNoCurvy)
-                SetFlag(o.PolyType, &H40, cbEnvMap)
-                SetFlag(o.PolyType, &H80, cbNoSmooth)
-                SetFlag(o.PolyType, &H8, cbWeapTri)
+                SetFlag(o.PolyType, UnModel.PolyFlags.FullBright, cbFullBright)
+                SetFlag(o.PolyType, UnModel.PolyFlags.NoCurvy, cbNoCurvy)
+                SetFlag(o.PolyType, UnModel.PolyFlags.EnvMap, cbEnvMap)
+                SetFlag(o.PolyType, UnModel.PolyFlags.NoSmooth, cbNoSmooth)
+                SetFlag(o.PolyType, UnModel.PolyFlags.WeaponTri, cbWeapTri)
 
                 ' The edits were made on o, so store it back into the list.
                 GlobalStuff.CurModel.PolyList(i) = o

@@ -226,22 +226,22 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
                 If UnModel.Model.IsPolyTwoSided(curTri.PolyType) Then OpenGL.glDisable(GL_CULL_FACE)
 
                 If ViewEffects Then
-                    ' The low three bits of PolyType pick the blend: 2 adds source to destination,
-                    ' and 4 gives source times destination twice. Depth writes are off so these
+                    ' The low three bits of PolyType pick the blend: Translucent adds source to
+                    ' destination, and Modulated gives source times destination twice. Depth writes are off so these
                     ' faces do not hide what is drawn after them.
-                    If (curTri.PolyType And &H7) = &H2& Then
+                    If (curTri.PolyType And &H7) = PolyFlags.Translucent Then
                         OpenGL.glEnable(GL_BLEND)
                         OpenGL.glDepthMask(0)
                         OpenGL.glBlendFunc(GL_ONE, GL_ONE)
                     End If
-                    If (curTri.PolyType And &H7) = &H4& Then
+                    If (curTri.PolyType And &H7) = PolyFlags.Modulated Then
                         OpenGL.glEnable(GL_BLEND)
                         OpenGL.glDepthMask(0)
                         OpenGL.glBlendFunc(GL_DST_COLOR, GL_SRC_COLOR)
                     End If
                     ' Texture parameters belong to the bound texture object, so this filter stays
                     ' on that texture until another group changes it.
-                    If (curTri.PolyType And &H80&) <> 0 Then
+                    If (curTri.PolyType And PolyFlags.NoSmooth) <> 0 Then
                         OpenGL.glTexParameteri(GL_TEXTURE_2D, GL_TEXTURE_MAG_FILTER, GL_NEAREST)
                     Else
                         OpenGL.glTexParameteri(GL_TEXTURE_2D, GL_TEXTURE_MAG_FILTER, GL_LINEAR)

@@ -46,11 +46,11 @@ Public Class PolyListForm
 	Public Function GetKind(ByVal polytype As Byte) As String
 		polytype = CByte(polytype And 7)
 		Select Case polytype
-			Case 0 : Return ""
-			Case 1 : Return "two sided"
-			Case 2 : Return "translucent"
-			Case 3 : Return "masked"
-			Case 4 : Return "modulated"
+			Case UnModel.PolyFlags.Normal : Return ""
+			Case UnModel.PolyFlags.NTwoSided : Return "two sided"
+			Case UnModel.PolyFlags.Translucent : Return "translucent"
+			Case UnModel.PolyFlags.Masked : Return "masked"
+			Case UnModel.PolyFlags.Modulated : Return "modulated"
 			Case Else : Return ""
 		End Select
 	End Function
@@ -60,11 +60,11 @@ Public Class PolyListForm
 	''' </summary>
 	Public Function GetFlags(ByVal polytype As Byte) As String
 		Dim flags As String = ""
-		If (polytype And 64) <> 0 Then flags &= "enviro "
-		If (polytype And 16) <> 0 Then flags &= "fullbright "
-		If (polytype And 32) <> 0 Then flags &= "nocurvy "
-		If (polytype And 128) <> 0 Then flags &= "nosmooth "
-		If (polytype And 8) <> 0 Then flags &= "weapon "
+		If (polytype And UnModel.PolyFlags.EnvMap) <> 0 Then flags &= "enviro "
+		If (polytype And UnModel.PolyFlags.FullBright) <> 0 Then flags &= "fullbright "
+		If (polytype And UnModel.PolyFlags.NoCurvy) <> 0 Then flags &= "nocurvy "
+		If (polytype And UnModel.PolyFlags.NoSmooth) <> 0 Then flags &= "nosmooth "
+		If (polytype And UnModel.PolyFlags.WeaponTri) <> 0 Then flags &= "weapon "
 		If flags.Length > 0 Then flags = flags.Trim(" "c)
 		Return flags
 	End Function
