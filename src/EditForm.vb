@@ -94,8 +94,7 @@ Public Class EditForm
             Dim o As UnModel.Triangle = GlobalStuff.CurModel.PolyList(i)
             If o.IsSelected Then
                 ' curr. poly
-                Dim o2 As UnModel.Triangle = GlobalStuff.CurModel.PolyList(i)
-                Dim currType As Byte = o2.PolyType
+                Dim currType As Byte = o.PolyType
                 ' The low three bits hold the render type 0 to 4, and bits &H8 to &H80 are the
                 ' flags. For example, &H93 is type 3 (Masked) with full brightness and no smooth.
                 Dim currTypeStripped As Byte = currType And 7

@@ -200,8 +200,6 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
             DrawLine3D(0, 0, -128, 0, 0, 0, Color.Gray)
         End If
 
-        Dim thisframeUint As UInt32 = FrameToDraw
-
         ' draw normal object, with proper UV mapping!
         Dim col_r, col_g, col_b As Single
         Dim curVert As Vector, curTri As Triangle
@@ -264,17 +262,17 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
                 col_b = 0 : col_g = 1 : col_r = 0
             End If
 
-            curVert = ModelToDraw.GetVert(thisframeUint, curTri.Vert1, SubFrameToDraw)
+            curVert = ModelToDraw.GetVert(FrameToDraw, curTri.Vert1, SubFrameToDraw)
             OpenGL.glColor3d(col_r, col_g, col_b)
             OpenGL.glTexCoord2f(curTri.UV1.U, curTri.UV1.V)
             OpenGL.glVertex3f(curVert.X, curVert.Y, curVert.Z)
 
-            curVert = ModelToDraw.GetVert(thisframeUint, curTri.Vert2, SubFrameToDraw)
+            curVert = ModelToDraw.GetVert(FrameToDraw, curTri.Vert2, SubFrameToDraw)
             OpenGL.glColor3d(col_r, col_g, col_b)
             OpenGL.glTexCoord2f(curTri.UV2.U, curTri.UV2.V)
             OpenGL.glVertex3f(curVert.X, curVert.Y, curVert.Z)
 
-            curVert = ModelToDraw.GetVert(thisframeUint, curTri.Vert3, SubFrameToDraw)
+            curVert = ModelToDraw.GetVert(FrameToDraw, curTri.Vert3, SubFrameToDraw)
             OpenGL.glColor3d(col_r, col_g, col_b)
             OpenGL.glTexCoord2f(curTri.UV3.U, curTri.UV3.V)
             OpenGL.glVertex3f(curVert.X, curVert.Y, curVert.Z)
@@ -324,7 +322,6 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
         OpenGL.glTranslatef(-CameraPosition.X, -CameraPosition.Y, -CameraPosition.Z)
 
         ' draw normal object
-        Dim thisframeUint As UInt32 = FrameToDraw
         Dim curVert As Vector, curTri As Triangle
         Dim i As Integer
         For i = 0 To ModelToDraw.PolyList.Count - 1
@@ -336,13 +333,13 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
             ' kept, so IDs repeat past 16777215 polygons.
             SetUniqueColor(CUInt(i + 1))
 
-            curVert = ModelToDraw.GetVert(thisframeUint, curTri.Vert1, SubFrameToDraw)
+            curVert = ModelToDraw.GetVert(FrameToDraw, curTri.Vert1, SubFrameToDraw)
             OpenGL.glVertex3f(curVert.X, curVert.Y, curVert.Z)
 
-            curVert = ModelToDraw.GetVert(thisframeUint, curTri.Vert2, SubFrameToDraw)
+            curVert = ModelToDraw.GetVert(FrameToDraw, curTri.Vert2, SubFrameToDraw)
             OpenGL.glVertex3f(curVert.X, curVert.Y, curVert.Z)
 
-            curVert = ModelToDraw.GetVert(thisframeUint, curTri.Vert3, SubFrameToDraw)
+            curVert = ModelToDraw.GetVert(FrameToDraw, curTri.Vert3, SubFrameToDraw)
             OpenGL.glVertex3f(curVert.X, curVert.Y, curVert.Z)
 
             OpenGL.glEnd()

@@ -179,7 +179,7 @@ Public Class ObjImportForm
         'Find maxAbs
         t = MaxAbs(x1t, y1t, z1t, x2t, y2t, z2t)
         'Set parameters; with nothing loaded there is no size to fit, and the scale stays
-        If t > 0 Then nuScaleOverall.Value = CDec((1 / (t)) * CDbl(Decimal.Subtract(128D, nuFitMargin.Value)))
+        If t > 0 Then nuScaleOverall.Value = CDec((1 / t) * (128D - nuFitMargin.Value))
         nuMoveX.Value = CDec(cx)
         nuMoveY.Value = CDec(cy)
         nuMoveZ.Value = CDec(cz)
@@ -206,7 +206,7 @@ Public Class ObjImportForm
         mul = MaxAbs(xMin + CDbl(cx), yMin + CDbl(cy), zMin + CDbl(cz), _
                        xMax + CDbl(cx), yMax + CDbl(cy), zMax + CDbl(cz))
         'Set parameter; with nothing loaded there is no size to fit, and the scale stays
-        If mul > 0 Then nuScaleOverall.Value = CDec((1 / mul) * CDbl(Decimal.Subtract(128D, nuFitMargin.Value)))
+        If mul > 0 Then nuScaleOverall.Value = CDec((1 / mul) * (128D - nuFitMargin.Value))
     End Sub
 
     Private Sub btnMoveScaleToFit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveScaleToFit.Click

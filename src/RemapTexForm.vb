@@ -13,7 +13,7 @@ Public Class RemapTexForm
         RemapArr(7) = Convert.ToByte(nu7.Value)
         RemapArr(8) = Convert.ToByte(nu8.Value)
 
-        Dim TempTri As New UnModel.Triangle()
+        Dim TempTri As UnModel.Triangle
         For x = 0 To GlobalStuff.CurModel.PolyList.Count - 1
             TempTri = GlobalStuff.CurModel.PolyList(x)
             ' Slots outside the range keep their number.

@@ -241,8 +241,7 @@ Partial Public Class TexUVPreviewForm
 
 		Select Case EditMode
 			Case EEditMode.MoveTris
-				Dim triptr As Integer = SelectedTri
-				Dim this_tri = CurModel.PolyList(triptr)
+				Dim this_tri = CurModel.PolyList(SelectedTri)
 				' Offsets are taken from the state at mouse down, so rounding does not pile up
 				' while dragging. Unlike the vertex modes, no clipping to 0..1 is done here.
 				this_tri.UV1.U = Round(InitialTriState.UV1.U + pos.U - InitialMousePosUv.U)
@@ -251,7 +250,7 @@ Partial Public Class TexUVPreviewForm
 				this_tri.UV2.V = Round(InitialTriState.UV2.V + pos.V - InitialMousePosUv.V)
 				this_tri.UV3.U = Round(InitialTriState.UV3.U + pos.U - InitialMousePosUv.U)
 				this_tri.UV3.V = Round(InitialTriState.UV3.V + pos.V - InitialMousePosUv.V)
-				CurModel.PolyList(triptr) = this_tri
+				CurModel.PolyList(SelectedTri) = this_tri
 
 			Case EEditMode.MoveSingleVerts, EEditMode.MoveSharedVerts
 				For i = 0 To SelectedVerts.Count - 1
