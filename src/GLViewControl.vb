@@ -1,7 +1,7 @@
 Imports CsGL.OpenGL
 Imports CsGL.OpenGL.OpenGL
 Imports System.Windows.Forms
-Imports UnModel
+Imports U3Dbinread.UnModel
 
 Partial Public Class GLViewControl : Inherits OpenGLControl
 

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports UnModel
+Imports U3Dbinread.UnModel
 
 Public Module GlobalStuff
 

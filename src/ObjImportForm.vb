@@ -1,5 +1,5 @@
 Imports System.IO
-Imports UnModel
+Imports U3Dbinread.UnModel
 
 Public Class ObjImportForm
 

@@ -1,4 +1,4 @@
-Imports UnModel
+Imports U3Dbinread.UnModel
 Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
 

@@ -72,11 +72,11 @@ Module Utils
     End Function
 
     ' Swaps two values
-    Public Function Swap(Of T)(ByRef a As T, ByRef b As T) As T
+    Public Sub Swap(Of T)(ByRef a As T, ByRef b As T)
         Dim temp As T = a
         a = b
         b = temp
-    End Function
+    End Sub
 
     ' Linear interpolation
     Public Function Lerp(ByVal a As Single, ByVal b As Single, ByVal v As Single) As Single
