@@ -9,9 +9,9 @@ Public Class OBJ
     Public Sub New(ByVal file As String)
         Dim group As Integer
         Dim groupname As String = ""
-        Using x As New IO.StreamReader(New IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read))
-        Do While x.EndOfStream = False
-            Dim line As String = x.ReadLine
+        Using reader As New IO.StreamReader(New IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read))
+        Do While reader.EndOfStream = False
+            Dim line As String = reader.ReadLine
             If line.StartsWith("v ") Then
                 Dim vert As New Vector
                 Dim dsplit As String() = line.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)

@@ -23,11 +23,11 @@ Public Class ObjImportForm
         ' The list box and Frames stay index-aligned, so removal takes the same index from both.
         Frames.Add(New OBJ(file))
         'Unmatched vertex count check
-        Dim rv = Frames(Frames.Count - 1).VertexList.Count
+        Dim vertCount = Frames(Frames.Count - 1).VertexList.Count
         ' The first frame compares against itself. The caller refreshes the info once after a
         ' whole batch.
-        If Not rv = Frames(0).VertexList.Count Then
-            MessageBox.Show("Frame """ & file & """ has different vertex count (" & CStr(rv) & ").", "Warning")
+        If Not vertCount = Frames(0).VertexList.Count Then
+            MessageBox.Show("Frame """ & file & """ has different vertex count (" & CStr(vertCount) & ").", "Warning")
         End If
     End Sub
 
@@ -163,7 +163,7 @@ Public Class ObjImportForm
         Dim cx, cy, cz As Double
         Dim x1t, y1t, z1t As Double
         Dim x2t, y2t, z2t As Double
-        Dim t As Double
+        Dim largest As Double
         '
         cx = 0.5 * (-xMax - xMin)
         cy = 0.5 * (-yMax - yMin)
@@ -177,9 +177,9 @@ Public Class ObjImportForm
         y2t = yMax + cy
         z2t = zMax + cz
         'Find maxAbs
-        t = MaxAbs(x1t, y1t, z1t, x2t, y2t, z2t)
+        largest = MaxAbs(x1t, y1t, z1t, x2t, y2t, z2t)
         'Set parameters; with nothing loaded there is no size to fit, and the scale stays
-        If t > 0 Then nuScaleOverall.Value = CDec((1 / t) * (128D - nuFitMargin.Value))
+        If largest > 0 Then nuScaleOverall.Value = CDec((1 / largest) * (128D - nuFitMargin.Value))
         nuMoveX.Value = CDec(cx)
         nuMoveY.Value = CDec(cy)
         nuMoveZ.Value = CDec(cz)
@@ -197,16 +197,16 @@ Public Class ObjImportForm
     End Function
 
     Sub ScaleToFit()
-        Dim mul As Double
+        Dim largest As Double
         'Var
         Dim cx As Decimal = nuMoveX.Value
         Dim cy As Decimal = nuMoveY.Value
         Dim cz As Decimal = nuMoveZ.Value
         'Find Max absolute value
-        mul = MaxAbs(xMin + CDbl(cx), yMin + CDbl(cy), zMin + CDbl(cz), _
-                       xMax + CDbl(cx), yMax + CDbl(cy), zMax + CDbl(cz))
+        largest = MaxAbs(xMin + CDbl(cx), yMin + CDbl(cy), zMin + CDbl(cz), _
+                           xMax + CDbl(cx), yMax + CDbl(cy), zMax + CDbl(cz))
         'Set parameter; with nothing loaded there is no size to fit, and the scale stays
-        If mul > 0 Then nuScaleOverall.Value = CDec((1 / mul) * (128D - nuFitMargin.Value))
+        If largest > 0 Then nuScaleOverall.Value = CDec((1 / largest) * (128D - nuFitMargin.Value))
     End Sub
 
     Private Sub btnMoveScaleToFit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveScaleToFit.Click

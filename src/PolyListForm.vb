@@ -25,9 +25,9 @@ Public Class PolyListForm
 			item.SubItems.Add(CStr(poly.Vert1))
 			item.SubItems.Add(CStr(poly.Vert2))
 			item.SubItems.Add(CStr(poly.Vert3))
-			item.SubItems.Add(PointF3DToString(CurModel.GetVert(CUInt(f), poly.Vert1, 0.0F)))
-			item.SubItems.Add(PointF3DToString(CurModel.GetVert(CUInt(f), poly.Vert2, 0.0F)))
-			item.SubItems.Add(PointF3DToString(CurModel.GetVert(CUInt(f), poly.Vert3, 0.0F)))
+			item.SubItems.Add(VectorToString(CurModel.GetVert(CUInt(f), poly.Vert1, 0.0F)))
+			item.SubItems.Add(VectorToString(CurModel.GetVert(CUInt(f), poly.Vert2, 0.0F)))
+			item.SubItems.Add(VectorToString(CurModel.GetVert(CUInt(f), poly.Vert3, 0.0F)))
 			item.SubItems.Add(NumToStr(poly.UV1.U))
 			item.SubItems.Add(NumToStr(poly.UV1.V))
 			item.SubItems.Add(NumToStr(poly.UV2.U))
@@ -69,7 +69,7 @@ Public Class PolyListForm
 		Return flags
 	End Function
 
-	Public Function PointF3DToString(ByVal p As UnModel.Vector) As String
+	Public Function VectorToString(ByVal p As UnModel.Vector) As String
 		Return NumToStr(p.X) & ", " & NumToStr(p.Y) & ", " & NumToStr(p.Z)
 	End Function
 

@@ -159,7 +159,7 @@ Partial Public Class TexUVPreviewForm
 					If this_tri.TextureNum = slot And (Not cbShowSelectedOnly.Checked Or this_tri.IsSelected) Then
 						For wdg = 1 To 3
 							Dim wedge As Wedge = CurModel.GetWedge(CUInt(t), CByte(wdg))
-							If near(InitialMousePosUv, wedge.UV) Then
+							If Near(InitialMousePosUv, wedge.UV) Then
 								found = True
 								' Squared distance is enough, because it is only used to pick the
 								' nearest candidate.
