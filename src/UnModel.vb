@@ -19,7 +19,7 @@ Public Module UnModel
 
         Public Shared Operator =(ByVal lhs As Vector, ByVal rhs As Vector) As Boolean
             ' Exact float comparison on all three axes, so a NaN component never equals itself.
-            Return ((((lhs.X = rhs.X) And (lhs.Y = rhs.Y)) And (lhs.Z = rhs.Z)))
+            Return lhs.X = rhs.X And lhs.Y = rhs.Y And lhs.Z = rhs.Z
         End Operator
 
         Public Shared Operator <>(ByVal lhs As Vector, ByVal rhs As Vector) As Boolean
@@ -71,10 +71,10 @@ Public Module UnModel
         ' Don't check for exact equality in the UV case
         ' as the packed values in .u3d have limited precision.
         Public Shared Operator =(ByVal lhs As UV, ByVal rhs As UV) As Boolean
-            ' The tolerance is 0.2/255, a fifth of one byte step written by CramUV. Being a
-            ' tolerance, this equality is not transitive.
-            Return ((Math.Abs(lhs.U - rhs.U) < 0.0007843137254901962) And _
-                    (Math.Abs(lhs.V - rhs.V) < 0.0007843137254901962))
+            ' The tolerance is a fifth of one byte step written by CramUV. Being a tolerance,
+            ' this equality is not transitive.
+            Return ((Math.Abs(lhs.U - rhs.U) < 0.2 / 255) And _
+                    (Math.Abs(lhs.V - rhs.V) < 0.2 / 255))
         End Operator
 
         Public Shared Operator <>(ByVal lhs As UV, ByVal rhs As UV) As Boolean
