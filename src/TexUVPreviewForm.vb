@@ -259,12 +259,12 @@ Partial Public Class TexUVPreviewForm
 					pos.U = Clip(Round(pos.U))
 					pos.V = Clip(Round(pos.V))
 					' WedgeNum is 1-based, matching GetWedge.
-					Select Case selected_vert.WedgeNum - 1
-						Case 0
-							this_tri.UV1 = pos
+					Select Case selected_vert.WedgeNum
 						Case 1
-							this_tri.UV2 = pos
+							this_tri.UV1 = pos
 						Case 2
+							this_tri.UV2 = pos
+						Case 3
 							this_tri.UV3 = pos
 					End Select
 					CurModel.PolyList(selected_vert.TriNum) = this_tri
