@@ -225,8 +225,8 @@ Partial Public Class GLViewControl : Inherits OpenGLControl
 
                 If ViewEffects Then
                     ' The low three bits of PolyType pick the blend: Translucent adds source to
-                    ' destination, and Modulated gives source times destination twice. Depth writes are off so these
-                    ' faces do not hide what is drawn after them.
+                    ' destination, and Modulated gives source times destination twice. Depth
+                    ' writes are off so these faces do not hide what is drawn after them.
                     If (curTri.PolyType And &H7) = PolyFlags.Translucent Then
                         OpenGL.glEnable(GL_BLEND)
                         OpenGL.glDepthMask(0)
